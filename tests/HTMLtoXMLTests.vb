@@ -46,7 +46,7 @@ Public Class HTMLtoXMLTests
     Public Sub ConvertEscapesForAndroidStrings()
         Using form As New frmMain
             Assert.Equal("ab", form.convert("a" & vbTab & "b"))
-            Assert.Equal("a\nb\n", form.convert("a" & Environment.NewLine & "b" & vbLf))
+            Assert.Equal("a\nb\n", form.convert("a" & vbCrLf & "b" & vbLf))
             Assert.Equal("&lt;a&gt; &amp;", form.convert("<a> &"))
             Assert.Equal("\""\'\@\\", form.convert("""'@\"))
             Assert.Equal("a b", form.convert("a   b"))
