@@ -25,7 +25,7 @@ Public Class frmMain
         For i As Integer = 0 To html.Length - 1
             Select Case html(i)
                 Case vbTab
-                    sb.Append("")
+                    sb.Append(" ")
                 Case vbLf
                     sb.Append("\n")
                 ' Carriage returns are dropped so a CRLF line ending yields a single \n.
@@ -50,10 +50,9 @@ Public Class frmMain
             End Select
         Next
         Dim ts As String = sb.ToString
-        ' Pairs are removed repeatedly, so a run of four spaces vanishes and a run of three leaves
-        ' one: "a   b" becomes "a b", "a    b" becomes "ab".
+        ' Pairs are joined repeatedly, so any run of spaces leaves one: "a    b" becomes "a b".
         While ts.Contains("  ")
-            ts = ts.Replace("  ", "")
+            ts = ts.Replace("  ", " ")
         End While
         Return ts
     End Function

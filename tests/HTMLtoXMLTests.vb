@@ -45,12 +45,12 @@ Public Class HTMLtoXMLTests
     <Fact>
     Public Sub ConvertEscapesForAndroidStrings()
         Using form As New frmMain
-            Assert.Equal("ab", form.convert("a" & vbTab & "b"))
+            Assert.Equal("a b", form.convert("a" & vbTab & "b"))
             Assert.Equal("a\nb\n", form.convert("a" & vbCrLf & "b" & vbLf))
             Assert.Equal("&lt;a&gt; &amp;", form.convert("<a> &"))
             Assert.Equal("\""\'\@\\", form.convert("""'@\"))
             Assert.Equal("a b", form.convert("a   b"))
-            Assert.Equal("ab", form.convert("a    b"))
+            Assert.Equal("a b", form.convert("a    b"))
         End Using
     End Sub
 End Class
