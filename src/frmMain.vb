@@ -1,12 +1,11 @@
 Public Class frmMain
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim f As New IO.FileInfo(Application.ExecutablePath)
-        Dim d As New IO.DirectoryInfo(f.Directory.ToString)
         Dim s As New Text.StringBuilder
         s.AppendLine("<?xml version=""1.0"" encoding=""utf-8""?>")
         s.AppendLine("<resources>")
         s.AppendLine()
-        For Each file In d.GetFiles
+        For Each file In f.Directory.GetFiles
             Select Case file.Extension.ToLower
                 Case ".htm", ".html", ".css", ".js"
                     ' Dots become underscores to form the resource name, e.g. "index.html" gives
